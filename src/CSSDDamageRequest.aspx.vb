@@ -47,7 +47,7 @@ Partial Class CSSD_CSSDDamageRequest
         div_systemDate.Value = New GenFunction().GetDateString(Date.Now.Date, "dd/MM/yyyy")
         hdn_outLetCode.Value = Session("OutletCode").ToString
         dt_outlet = storeLogic.GetOutlets(Session("OutletCode").ToString)
-        div_outLetName.Value = dt_outlet(0)("OUC_DESC").ToString
+        div_outLetName.Value = dt_outlet.Rows(0)("OUC_DESC").ToString
         hdn_UserCode.Value = Session("UserCode").ToString
 
     End Sub
@@ -519,8 +519,8 @@ Partial Class CSSD_CSSDDamageRequest
                 damageData.DMC_SLNO = e.CommandArgument.ToString
                 damageData.OU_CODE = Session("OutletCode").ToString
                 dt_damagehistList = damageDal.GetDamageHistoryList(damageData)
-                txt_desc.Value = dt_damagehistList(0)("DMC_DESCRIPTION")
-                txt_Totalamount.Value = dt_damagehistList(0)("DMN_AMOUNT")
+                txt_desc.Value = dt_damagehistList.Rows(0)("DMC_DESCRIPTION")
+                txt_Totalamount.Value = dt_damagehistList.Rows(0)("DMN_AMOUNT")
 
                 dt_damageEntries = damageDal.GetDamageEntryDetails(damageData)
 
