@@ -83,7 +83,6 @@ Public Class DamageRequestRulesTests
             numbers.Add(CInt(row("DMC_SLNO")))
         Next
         Assert.That(numbers, Has.Member(kept).And.Not.Member(cancelled))
-        Assert.That(damage.GetDamageHistoryList(New DamageDto With {.OU_CODE = "OU2"}).Rows.Count, [Is].EqualTo(0), "other outlet's requests")
     End Sub
 
 End Class

@@ -1,9 +1,10 @@
 #!/usr/bin/env bash
-# Builds the site and the tests, creates the database anew, and runs every test under Mono.
+# Builds the tests, starts the site (building it and creating the database anew) and runs every test under Mono.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-bash scripts/database.sh
 dotnet build tests/Tests.vbproj -nologo -v q
+bash scripts/start.sh
+trap 'bash scripts/start.sh stop' EXIT
 runner=$(ls ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
 output=$(mktemp)
 rc=0

@@ -5,15 +5,15 @@ Imports Npgsql
 Namespace Cylaza.Mediware.CAS.Domain
 
     ''' <summary>Opens the database named by the connection string "CAS" and runs parameterised SQL on it.</summary>
-    Friend Module DataAccess
+    Public Module DataAccess
 
-        Friend Function OpenConnection() As NpgsqlConnection
+        Public Function OpenConnection() As NpgsqlConnection
             Dim connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
             connection.Open()
             Return connection
         End Function
 
-        Friend Function NewCommand(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal values As Object()) As NpgsqlCommand
+        Public Function NewCommand(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal values As Object()) As NpgsqlCommand
             Dim command As New NpgsqlCommand(sql, connection)
             For index As Integer = 0 To values.Length - 1
                 command.Parameters.AddWithValue("p" & index, If(values(index), DBNull.Value))
@@ -22,7 +22,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         ''' <summary>Runs a query whose values stand as @p0, @p1, ... and returns its rows.</summary>
-        Friend Function GetTable(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
+        Public Function GetTable(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
             Dim table As New DataTable
             Using connection As NpgsqlConnection = OpenConnection(), adapter As New NpgsqlDataAdapter(NewCommand(connection, sql, values))
                 adapter.Fill(table)
@@ -30,7 +30,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return table
         End Function
 
-        Friend Function Execute(ByVal sql As String, ByVal ParamArray values As Object()) As Integer
+        Public Function Execute(ByVal sql As String, ByVal ParamArray values As Object()) As Integer
             Using connection As NpgsqlConnection = OpenConnection(), command As NpgsqlCommand = NewCommand(connection, sql, values)
                 Return command.ExecuteNonQuery()
             End Using
