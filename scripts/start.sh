@@ -40,6 +40,7 @@ http {
         }
         location /jqueryui/css/cupertino/ { alias /usr/share/javascript/jquery-ui-themes/cupertino/; }
         location /javascript/ { alias /usr/share/javascript/; }
+        location /Scripts/ { }
         location ~* ^/img/[^/]+\.png$ { try_files /Img/placeholder.svg =404; }
         location / {
             include /etc/nginx/fastcgi_params;

@@ -226,7 +226,7 @@ Partial Class CSSD_CSSDDamageRequest
                         rptDamageReqItems.DataSource = dt_DamageDetails
                         rptDamageReqItems.DataBind()
                         div_DamageList.Visible = False
-                        genFun.RunScript(Me, "$('#divDamageReqItems').show(); $('#div_DamageList').hide();$('#div_DamageItemHistDetails').hide();$('# div_damageHist').hide();", False)
+                        genFun.RunScript(Me, "$('#divDamageReqItems').show(); $('#div_DamageList').hide();$('#div_DamageItemHistDetails').hide();$('#div_damageHist').hide();", False)
 
                     End If
 
@@ -443,7 +443,7 @@ Partial Class CSSD_CSSDDamageRequest
                     CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value = ""
                     CType(.FindControl("txt_batchCode"), HtmlInputText).Value = ""
                     CType(.FindControl("txt_MedList"), HtmlInputText).Value = ""
-                    CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value = ""
+                    CType(.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value = ""
                     CType(.FindControl("txt_expDate"), HtmlInputText).Value = ""
                     CType(.FindControl("txt_qty"), HtmlInputText).Value = ""
                     CType(.FindControl("span_batchQty"), HtmlInputText).Value = ""
@@ -526,7 +526,7 @@ Partial Class CSSD_CSSDDamageRequest
 
                 Rptr_DamageItemView.DataSource = dt_damageEntries
                 Rptr_DamageItemView.DataBind()
-                genFun.RunScript(Me, " $('#div_DamageList').hide();$('#div_DamageItemHistDetails').show();$('# div_damageHist').hide();", False)
+                genFun.RunScript(Me, " $('#div_DamageList').hide();$('#div_DamageItemHistDetails').show();$('#div_damageHist').hide();", False)
             Case "DeleteRow"
                 damageData.DMC_SLNO = e.CommandArgument.ToString
                 damageData.US_CODE = Session("UserCode").ToString
@@ -534,7 +534,7 @@ Partial Class CSSD_CSSDDamageRequest
                 damageData.DMC_SLNO = e.CommandArgument.ToString
                 damageData.OU_CODE = Session("OutletCode").ToString
                 If (damageDal.CancelDamageEntry(damageData)) Then
-                    dt_damagehistList = damageDal.GetDamageHistoryList(damageData)
+                    dt_damagehistList = damageDal.GetDamageHistoryList(New DamageDto With {.OU_CODE = damageData.OU_CODE})
                     RptrDamageHistory.DataSource = dt_damagehistList
                     ShowMessage("Entry Cancelled", True)
                     RptrDamageHistory.DataBind()

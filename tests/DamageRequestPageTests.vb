@@ -21,7 +21,7 @@ Public Class DamageRequestPageTests
             {"txt_expDate", "31/12/2027"}, {"hdnFooterBatchQty", batchQty}, {"txt_qty", qty}, {"txt_type", "Tablet"},
             {"hdnFootertypeCode", "TAB"}, {"txt_rate", rate}, {"txt_amount", (CDbl(qty) * CDbl(rate)).ToString()}}
         For Each value As KeyValuePair(Of String, String) In values
-            client.Fields(PageClient.Footer & value.Key) = value.Value
+            client.Fields(client.EntryRow(value.Key)) = value.Value
         Next
     End Sub
 
@@ -44,7 +44,7 @@ Public Class DamageRequestPageTests
         Assert.That(client.Fields("div_outLetName"), [Is].EqualTo("Main Pharmacy"))
         Assert.That(client.Fields("div_systemDate"), [Is].EqualTo(Date.Today.ToString("dd/MM/yyyy")))
         Assert.That(client.Fields("div_UserName"), [Is].EqualTo("Asha Nair"))
-        Assert.That(client.Fields, Does.ContainKey(PageClient.Footer & "txt_MedList"), "the entry row")
+        Assert.That(client.Fields, Does.ContainKey("Rptr_DamageList$ctl01$txt_MedList"), "the entry row")
     End Sub
 
     <Test>
@@ -52,7 +52,7 @@ Public Class DamageRequestPageTests
         Dim client As PageClient = OpenPage("U1")
         Dim slNo As String = client.Fields("div_DamageId")
         FillEntryRow(client, "IT4", "Surgical Gloves", "SG401", "1000", "3", "8")
-        client.PostBack(PageClient.Footer & "StoreReqImagebtnAdd", image:=True)
+        client.PostBack(client.EntryRow("StoreReqImagebtnAdd"), image:=True)
         Assert.That(client.PostBack("SaveButton"), Does.Contain("Description Is Empty"))
 
         client.Fields("txt_desc") = "Torn packs"
@@ -88,11 +88,12 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J10_CancelsAnEarlierRequest()
+    Public Sub J10_CancelsAnEarlierRequestAndListsTheOthers()
+        SaveForOutlet("OU2", "U2", "Still listed")
         Dim slNo As Integer = SaveForOutlet("OU2", "U2", "Entered twice")
         Dim client As PageClient = OpenPage("U2")
         client.PostBack(client.ButtonInRow("Entered twice", "ListingDelete"), image:=True)
-        Assert.That(client.Text, Does.Contain("Entry Cancelled").And.Not.Contain("Entered twice"))
+        Assert.That(client.Text, Does.Contain("Entry Cancelled").And.Contain("Still listed").And.Not.Contain("Entered twice"))
         Assert.That(DamageRequestRulesTests.Scalar("SELECT drc_cancel || drc_canceluscode FROM damage_request WHERE drc_slno = " & slNo), [Is].EqualTo("YU2"))
     End Sub
 

@@ -8,7 +8,6 @@ Imports System.Text.RegularExpressions
 Public Class PageClient
 
     Public Shared ReadOnly Site As String = If(Environment.GetEnvironmentVariable("SITE_URL"), "http://127.0.0.1:8080")
-    Public Const Footer As String = "Rptr_DamageList$ctl01$"
 
     Private ReadOnly _cookies As New CookieContainer
     Private _url As String
@@ -104,6 +103,12 @@ Public Class PageClient
     Private Shared Function Attribute(ByVal tag As String, ByVal name As String) As String
         Dim found As Match = Regex.Match(tag, "\s" & name & "=""([^""]*)""", RegexOptions.IgnoreCase)
         Return If(found.Success, WebUtility.HtmlDecode(found.Groups(1).Value), Nothing)
+    End Function
+
+    ''' <summary>The posted name of a field or button of the entry row (the list's footer, whose number grows with the list).</summary>
+    Public Function EntryRow(ByVal name As String) As String
+        Dim medicine As String = Fields.Keys.First(Function(key) key.StartsWith("Rptr_DamageList$") AndAlso key.EndsWith("$txt_MedList"))
+        Return medicine.Substring(0, medicine.Length - "txt_MedList".Length) & name
     End Function
 
     ''' <summary>The name of the button in the table row that shows text, e.g. a history row's ListingEdit.</summary>

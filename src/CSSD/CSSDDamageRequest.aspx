@@ -9,6 +9,9 @@
     <link href="../css/EMRStyle.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" type="text/css" />
     <link href="../CSS/jquery-DT-pagination.css" rel="stylesheet" type="text/css" />
+    <script src="../javascript/jquery/jquery.min.js" type="text/javascript"></script>
+    <script src="../javascript/jquery-ui/jquery-ui.min.js" type="text/javascript"></script>
+    <script src="../Scripts/CSSDDamageRequest.js" type="text/javascript"></script>
     <% InitializeRepeater()%>
 </head>
 <body>
@@ -24,6 +27,8 @@
                     Processing.. Please Wait...</div>
             </ProgressTemplate>
         </asp:UpdateProgress>
+        <div id="divMessage" style="display: none">
+        </div>
     <div style="height: 350px; display: table; width: 100%;">
         <div style="width: 100%; display: table-row">
             <div style="display: table-cell;">
