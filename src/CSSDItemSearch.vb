@@ -24,9 +24,10 @@ Public Class CSSD_CSSDItemSearch
             Next
         Else
             For Each row As DataRow In store.GetItemBatches(outletCode, context.Request("item")).Rows
+                Dim expDate As String = New GenFunction().GetDateString(CDate(row("itd_expdate")), "dd/MM/yyyy")
                 list.Add(New Dictionary(Of String, Object) From {
-                    {"label", String.Format("{0} (exp {1:dd/MM/yyyy}, stock {2})", row("itc_batchno"), row("itd_expdate"), row("itn_qty"))},
-                    {"value", row("itc_batchno")}, {"expDate", New GenFunction().GetDateString(CDate(row("itd_expdate")), "dd/MM/yyyy")},
+                    {"label", String.Format("{0} (exp {1}, stock {2})", row("itc_batchno"), expDate, row("itn_qty"))},
+                    {"value", row("itc_batchno")}, {"expDate", expDate},
                     {"qty", row("itn_qty")}, {"typeCode", row("ut_code")}, {"type", row("utc_desc")}, {"rate", row("itn_prate")}})
             Next
         End If
