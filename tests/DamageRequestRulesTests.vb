@@ -1,18 +1,12 @@
 Imports System.Data
-Imports Npgsql
 
 ''' <summary>The rules the page's jobs rest on, through the domain classes, against the PostgreSQL
 ''' database that tests/run.sh creates with the sample rows.</summary>
 <TestFixture>
 Public Class DamageRequestRulesTests
 
-    Friend Const ConnectionString As String = "Host=127.0.0.1;Port=5432;Database=cas;Username=cas;Password=cas"
-
     Friend Shared Function Scalar(ByVal sql As String) As Object
-        Using connection As New NpgsqlConnection(ConnectionString)
-            connection.Open()
-            Return New NpgsqlCommand(sql, connection).ExecuteScalar()
-        End Using
+        Return GetTable(sql).Rows(0)(0)
     End Function
 
     ''' <summary>Saves a request of outlet OU1 by user U1 with the given (item, batch, qty) items; returns its number.</summary>
