@@ -98,7 +98,7 @@ Partial Class CSSD_CSSDDamageRequest
             _genFun.RunScript(Me, "ShowError('Warning','Description Is Empty')", False)
             txt_desc.Focus()
             Return False
-        ElseIf (Rptr_DamageList.Items.Count <= 0) Then
+        ElseIf (Rptr_DamageList.Items.Cast(Of RepeaterItem).Count(Function(item) CType(item.FindControl("hdnItemCancel"), HtmlInputHidden).Value <> "C") <= 0) Then
             _genFun.RunScript(Me, "ShowError('Warning','No Items Enlisted')", False)
             Rptr_DamageList.Controls(Rptr_DamageList.Controls.Count - 1).Controls(0).FindControl("txt_MedList").Focus()
             Return False
@@ -281,7 +281,7 @@ Partial Class CSSD_CSSDDamageRequest
                         genFunc.RunScript(Me, "ResetRepeater();", False)
                         Exit Sub
                     End If
-                    If CType(.FindControl("txt_qty"), HtmlInputText).Value.Trim.Length = 0 Then
+                    If CType(.FindControl("txt_qty"), HtmlInputText).Value.Trim.Length = 0 OrElse Not Double.TryParse(CType(.FindControl("txt_qty"), HtmlInputText).Value.Trim, Nothing) Then
                         genFunc.RunScript(Me, "ShowError('Warning','Qty cannot be Blank');", False)
                         CType(.FindControl("txt_qty"), HtmlInputText).Focus()
                         genFunc.RunScript(Me, "ResetRepeater();", False)
@@ -331,7 +331,7 @@ Partial Class CSSD_CSSDDamageRequest
                     If (dt.Select("ItemSlno='" & CType(.FindControl("hidFootItemSlno"), HtmlInputHidden).Value & "'")).Count <> 0 Then
                         dr = dt.Select("ItemSlno='" & CType(.FindControl("hidFootItemSlno"), HtmlInputHidden).Value & "'").FirstOrDefault
                     ElseIf dt.Select("MedCode='" & CType(.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value _
-                         & "' AND BatchCode='" & CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value & "'").Count = 0 Then
+                         & "' AND BatchCode='" & CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value & "' AND ItemCancel<>'C'").Count = 0 Then
                         dr = dt.NewRow
                         slNo = slNo + 1
                         dr("SlNo") = slNo
@@ -357,7 +357,7 @@ Partial Class CSSD_CSSDDamageRequest
                     dr("Amount") = CType(.FindControl("txt_amount"), HtmlInputText).Value
 
                     If dt.Select("MedCode='" & CType(.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value _
-                         & "' AND BatchCode='" & CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value & "'").Count = 0 Then
+                         & "' AND BatchCode='" & CType(.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value & "' AND ItemCancel<>'C'").Count = 0 Then
                         dt.Rows.Add(dr)
                     End If
 

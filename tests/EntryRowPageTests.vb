@@ -46,6 +46,9 @@ Public Class EntryRowPageTests
 
         client.PostBack("Rptr_DamageList$ctl01$ListingDelete", image:=True)
         Assert.That(client.Text, Does.Contain("value=""24""").And.Not.Contain("Paracetamol 500mg"))
+
+        Assert.That(Add(client, "IT1", "Paracetamol 500mg", "PC101", "500", "2", "1.5"), Does.Not.Contain("Entry already added"), "a deleted row is no duplicate")
+        Assert.That(client.Text, Does.Contain("value=""27""").And.Contain("Paracetamol 500mg"))
     End Sub
 
     <Test>

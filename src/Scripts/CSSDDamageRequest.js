@@ -85,11 +85,12 @@ function keyCodeEnterFocusNext() {
     });
 }
 
-// Runs after the page loads and after every UpdatePanel refresh: the list of earlier requests shows
-// in new-request mode, that is while the entry grid is shown.
+// Runs after the page loads and after every UpdatePanel refresh, a refused Save's too: the entry row's
+// pickers are set up anew, and the list of earlier requests shows in new-request mode, that is while
+// the entry grid is shown.
 function pageLoad() {
     if ($('#div_DamageList').is(':visible')) $('#div_damageHist').show();
-    formatDecimals();
+    ResetRepeater();
 }
 
 $(document).on('click', '[id$="StoreReqImagebtnAdd"]', function () {
