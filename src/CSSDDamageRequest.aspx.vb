@@ -37,9 +37,8 @@ Partial Class CSSD_CSSDDamageRequest
 
     Public Sub LoadPageInitData()
         Dim cssddal As New CssdBLL
-        Dim storeLogic As New Cylaza.Mediware.CAS.Domain.GeneralStoreBLL
+        Dim storeLogic As New GeneralStoreBLL
         Dim dt_outlet As New DataTable
-        Dim gen As New GenFunction
         Dim code As String = cssddal.GetDamageRequestSlNo
         div_DamageId.Value = code
         hdn_damageCode.Value = code
@@ -110,7 +109,6 @@ Partial Class CSSD_CSSDDamageRequest
     Public Function SaveData() As Boolean
         Dim cssdDal As New CssdBLL
         Dim rowIdx As Integer
-        Dim slNo As Integer
         Dim CSSDDamageReqItem As CSSDDamageRequestItemDto
         Dim CSSDDamageReq As New CSSDDamageRequestDto
         Dim genFunc As GenFunction
@@ -124,7 +122,6 @@ Partial Class CSSD_CSSDDamageRequest
             CSSDDamageReq.US_CODE = Session("UserCode").ToString
             CSSDDamageReq.DRC_APPROVED = "N"c
             CSSDDamageReq.DRC_MHCODE = Session("HoCode")
-            slNo = 1
             With Rptr_DamageList
                 For rowIdx = 0 To Rptr_DamageList.Items.Count - 1
                     With Rptr_DamageList.Controls(Rptr_DamageList.Controls.Count - 1).Controls(0)
@@ -139,7 +136,6 @@ Partial Class CSSD_CSSDDamageRequest
                         CSSDDamageReqItem.DRC_CANCEL = "N"c
                         CSSDDamageReqItem.DRC_APPROVED = "N"c
                         CSSDDamageReqItem.DRC_REJECTED = "N"c
-                        slNo = slNo + 1
                         CSSDDamageReq.DamageRequestItem.Add(CSSDDamageReqItem)
                     End With
                 Next
@@ -156,7 +152,7 @@ Partial Class CSSD_CSSDDamageRequest
 
     Public Function UpdateData() As Boolean
         Dim Dal As New CssdBLL
-        Dim SlNo As Integer
+        Dim rowIdx As Integer
         Dim CSSDDamageReqItem As CSSDDamageRequestItemDto
         Dim CSSDDamageReq As New CSSDDamageRequestDto
         Dim genFunc As GenFunction
@@ -165,10 +161,10 @@ Partial Class CSSD_CSSDDamageRequest
             CSSDDamageReq.DRC_SLNO = Request("slno").Trim
 
             With rptDamageReqItems
-                For SlNo = 0 To rptDamageReqItems.Items.Count - 1
+                For rowIdx = 0 To rptDamageReqItems.Items.Count - 1
                     With rptDamageReqItems.Controls(rptDamageReqItems.Controls.Count - 1).Controls(0)
                         CSSDDamageReqItem = New CSSDDamageRequestItemDto
-                        If CType(rptDamageReqItems.Items(SlNo).FindControl("chkApproved"), HtmlInputCheckBox).Checked = True Then
+                        If CType(rptDamageReqItems.Items(rowIdx).FindControl("chkApproved"), HtmlInputCheckBox).Checked = True Then
                             CSSDDamageReqItem.DRC_APPROVED = "Y"c
                             CSSDDamageReq.DRC_APPROVED = "Y"c
                         Else
@@ -176,15 +172,15 @@ Partial Class CSSD_CSSDDamageRequest
 
                         End If
 
-                        If CType(rptDamageReqItems.Items(SlNo).FindControl("chkRejected"), HtmlInputCheckBox).Checked = True Then
+                        If CType(rptDamageReqItems.Items(rowIdx).FindControl("chkRejected"), HtmlInputCheckBox).Checked = True Then
                             CSSDDamageReqItem.DRC_REJECTED = "Y"c
 
                         Else
                             CSSDDamageReqItem.DRC_REJECTED = "N"c
 
                         End If
-                        CSSDDamageReqItem.IT_CODE = CType(rptDamageReqItems.Items(SlNo).FindControl("hdnReqItemCode"), HtmlInputHidden).Value.Trim
-                        CSSDDamageReqItem.OU_CODE = CType(rptDamageReqItems.Items(SlNo).FindControl("hdnReqOutletCode"), HtmlInputHidden).Value.Trim
+                        CSSDDamageReqItem.IT_CODE = CType(rptDamageReqItems.Items(rowIdx).FindControl("hdnReqItemCode"), HtmlInputHidden).Value.Trim
+                        CSSDDamageReqItem.OU_CODE = CType(rptDamageReqItems.Items(rowIdx).FindControl("hdnReqOutletCode"), HtmlInputHidden).Value.Trim
                         CSSDDamageReqItem.DRD_APPREJDATE = DateTime.Now
                         CSSDDamageReqItem.DRC_APREJUSCODE = Session("UserCode").ToString
                         CSSDDamageReq.DamageRequestItem.Add(CSSDDamageReqItem)
@@ -202,7 +198,7 @@ Partial Class CSSD_CSSDDamageRequest
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Dim genFun As New GenFunction
-        Dim cssdLogic As New Cylaza.Mediware.CAS.Domain.CssdBLL
+        Dim cssdLogic As New CssdBLL
 
         genFun.CheckSession()
         If Not Page.IsPostBack Then
@@ -246,7 +242,6 @@ Partial Class CSSD_CSSDDamageRequest
         Dim rowIdx As Integer
         Dim dr As DataRow
         Dim genFunc As GenFunction
-        Dim genFun As GenFunction
         Dim slNo As Integer = 0
         Dim itcSlnoFromAddClicked As Integer = 0
         genFunc = New GenFunction
@@ -455,8 +450,7 @@ Partial Class CSSD_CSSDDamageRequest
                 End With
         End Select
 
-        genFun = New GenFunction
-        genFun.RunScript(Me, "ResetRepeater();", False)
+        genFunc.RunScript(Me, "ResetRepeater();", False)
 
         If Rptr_DamageList.Items.Count > 0 Then
             Dim totalAmount As Double = 0
@@ -530,8 +524,6 @@ Partial Class CSSD_CSSDDamageRequest
             Case "DeleteRow"
                 damageData.DMC_SLNO = e.CommandArgument.ToString
                 damageData.US_CODE = Session("UserCode").ToString
-                damageData.OU_CODE = Session("OutletCode").ToString
-                damageData.DMC_SLNO = e.CommandArgument.ToString
                 damageData.OU_CODE = Session("OutletCode").ToString
                 If (damageDal.CancelDamageEntry(damageData)) Then
                     dt_damagehistList = damageDal.GetDamageHistoryList(New DamageDto With {.OU_CODE = damageData.OU_CODE})
