@@ -34,7 +34,7 @@ Public Class DamageRequestPageTests
     End Function
 
     <Test>
-    Public Sub J1_OpensANewRequestForTheSignedInUserOnly()
+    Public Sub OpensANewRequestForTheSignedInUserOnly()
         Dim stranger As New PageClient
         stranger.Get(PagePath)
         Assert.That(stranger.Location, Does.EndWith("/Login.aspx"))
@@ -48,7 +48,7 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J6_SavesTheRequestWithItsItemsOnceItHasADescription()
+    Public Sub SavesTheRequestWithItsItemsOnceItHasADescription()
         Dim client As PageClient = OpenPage("U1")
         Dim slNo As String = client.Fields("div_DamageId")
         FillEntryRow(client, "IT4", "Surgical Gloves", "SG401", "1000", "3", "8")
@@ -65,7 +65,7 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J7_J8_ApprovesAPendingRequestsItemAndReturnsToTheApprovalList()
+    Public Sub ApprovesAPendingRequestsItemAndReturnsToTheApprovalList()
         Dim client As PageClient = OpenPage("U2", "?slno=1&Status=P&PageFrom=DamageApproval")
         Assert.That(client.Text, Does.Contain("Paracetamol 500mg").And.Contain("Cough Syrup 100ml"))
         Assert.That(client.Fields("txt_desc"), Does.Contain("Broken in transit"))
@@ -79,7 +79,7 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J9_ShowsAnEarlierRequestWithItsItems()
+    Public Sub ShowsAnEarlierRequestWithItsItems()
         SaveForOutlet("OU2", "U2", "Seal broken")
         Dim client As PageClient = OpenPage("U2")
         client.PostBack(client.ButtonInRow("Seal broken", "ListingEdit"), image:=True)
@@ -88,7 +88,7 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J10_CancelsAnEarlierRequestAndListsTheOthers()
+    Public Sub CancelsAnEarlierRequestAndListsTheOthers()
         SaveForOutlet("OU2", "U2", "Still listed")
         Dim slNo As Integer = SaveForOutlet("OU2", "U2", "Entered twice")
         Dim client As PageClient = OpenPage("U2")
@@ -98,7 +98,7 @@ Public Class DamageRequestPageTests
     End Sub
 
     <Test>
-    Public Sub J11_ViewRequestsOpensTheApprovalList()
+    Public Sub ViewRequestsOpensTheApprovalList()
         Dim client As PageClient = OpenPage("U1")
         client.PostBack("btnViewPrevious")
         Assert.That(client.Location, Does.EndWith("/CSSD/DamageApproval.aspx"))

@@ -10,7 +10,7 @@ Public Class EntryRowPageTests
     End Function
 
     <Test>
-    Public Sub J2_AddsAnItemWithinTheBatchStockAndTotals()
+    Public Sub AddsAnItemWithinTheBatchStockAndTotals()
         Dim client As PageClient = DamageRequestPageTests.OpenPage("U1")
         Assert.That(Add(client, "IT1", "Paracetamol 500mg", "PC101", "500", "501", "1.5"), Does.Contain("Qty Exceeded Batch Qty"))
         Assert.That(client.Fields.ContainsKey("Rptr_DamageList$ctl01$hdnMedCode"), [Is].False, "no row")
@@ -22,7 +22,7 @@ Public Class EntryRowPageTests
     End Sub
 
     <Test>
-    Public Sub J3_EditPutsTheRowBackInTheEntryRowAndAddUpdatesIt()
+    Public Sub EditPutsTheRowBackInTheEntryRowAndAddUpdatesIt()
         Dim client As PageClient = DamageRequestPageTests.OpenPage("U1")
         Add(client, "IT1", "Paracetamol 500mg", "PC101", "500", "4", "1.5")
         client.PostBack("Rptr_DamageList$ctl01$ListingEdit", image:=True)
@@ -37,7 +37,7 @@ Public Class EntryRowPageTests
     End Sub
 
     <Test>
-    Public Sub J4_DeleteRemovesTheRowAndItsAmountFromTheTotal()
+    Public Sub DeleteRemovesTheRowAndItsAmountFromTheTotal()
         Dim client As PageClient = DamageRequestPageTests.OpenPage("U1")
         Add(client, "IT1", "Paracetamol 500mg", "PC101", "500", "4", "1.5")
         Assert.That(Add(client, "IT1", "Paracetamol 500mg", "PC101", "500", "2", "1.5"), Does.Contain("Entry already added"))
@@ -52,7 +52,7 @@ Public Class EntryRowPageTests
     End Sub
 
     <Test>
-    Public Sub J5_ClearEmptiesTheEntryRow()
+    Public Sub ClearEmptiesTheEntryRow()
         Dim client As PageClient = DamageRequestPageTests.OpenPage("U1")
         DamageRequestPageTests.FillEntryRow(client, "IT1", "Paracetamol 500mg", "PC101", "500", "4", "1.5")
         client.PostBack(client.EntryRow("StoreReqImagebtnClear"), image:=True)
