@@ -25,14 +25,6 @@ Public Class DamageRequestPageTests
         Next
     End Sub
 
-    Private Shared Function SaveForOutlet(ByVal outlet As String, ByVal user As String, ByVal description As String) As Integer
-        Dim request As New CSSDDamageRequestDto With {.DRC_DESCRIPTION = description, .OU_CODE = outlet, .US_CODE = user, .DRD_DATE = Date.Now, .DRN_AMOUNT = 56}
-        request.DamageRequestItem.Add(New CSSDDamageRequestItemDto With {.IT_CODE = "IT3", .DRC_BATCHNO = "CS302", .DRN_QTY = 1, .DRN_AMOUNT = 56})
-        Dim slNo As Integer = CInt(New CssdBLL().GetDamageRequestSlNo())
-        Call New CssdBLL().SaveDamageRequestForOutlet(request)
-        Return slNo
-    End Function
-
     <Test>
     Public Sub OpensANewRequestForTheSignedInUserOnly()
         Dim stranger As New PageClient
@@ -80,7 +72,7 @@ Public Class DamageRequestPageTests
 
     <Test>
     Public Sub ShowsAnEarlierRequestWithItsItems()
-        SaveForOutlet("OU2", "U2", "Seal broken")
+        DamageRequestRulesTests.SaveRequest("OU2", "U2", "Seal broken", {"IT3", "CS302", 1})
         Dim client As PageClient = OpenPage("U2")
         client.PostBack(client.ButtonInRow("Seal broken", "ListingEdit"), image:=True)
         Assert.That(client.Fields("txt_desc"), [Is].EqualTo("Seal broken"))
@@ -89,8 +81,8 @@ Public Class DamageRequestPageTests
 
     <Test>
     Public Sub CancelsAnEarlierRequestAndListsTheOthers()
-        SaveForOutlet("OU2", "U2", "Still listed")
-        Dim slNo As Integer = SaveForOutlet("OU2", "U2", "Entered twice")
+        DamageRequestRulesTests.SaveRequest("OU2", "U2", "Still listed", {"IT3", "CS302", 1})
+        Dim slNo As Integer = DamageRequestRulesTests.SaveRequest("OU2", "U2", "Entered twice", {"IT3", "CS302", 1})
         Dim client As PageClient = OpenPage("U2")
         client.PostBack(client.ButtonInRow("Entered twice", "ListingDelete"), image:=True)
         Assert.That(client.Text, Does.Contain("Entry Cancelled").And.Contain("Still listed").And.Not.Contain("Entered twice"))

@@ -9,9 +9,9 @@ Public Class DamageRequestRulesTests
         Return GetTable(sql).Rows(0)(0)
     End Function
 
-    ''' <summary>Saves a request of outlet OU1 by user U1 with the given (item, batch, qty) items; returns its number.</summary>
-    Private Shared Function SaveRequest(ByVal description As String, ParamArray items As Object()()) As Integer
-        Dim request As New CSSDDamageRequestDto With {.DRC_DESCRIPTION = description, .OU_CODE = "OU1", .US_CODE = "U1",
+    ''' <summary>Saves a request of the outlet by the user with the given (item, batch, qty) items; returns its number.</summary>
+    Friend Shared Function SaveRequest(ByVal outlet As String, ByVal user As String, ByVal description As String, ParamArray items As Object()()) As Integer
+        Dim request As New CSSDDamageRequestDto With {.DRC_DESCRIPTION = description, .OU_CODE = outlet, .US_CODE = user,
                                                        .DRC_MHCODE = "H1", .DRD_DATE = Date.Now, .DRN_AMOUNT = 10}
         For Each item As Object() In items
             request.DamageRequestItem.Add(New CSSDDamageRequestItemDto With {.IT_CODE = item(0), .DRC_BATCHNO = item(1), .DRN_QTY = item(2), .DRN_AMOUNT = item(2) * 2})
@@ -23,7 +23,7 @@ Public Class DamageRequestRulesTests
 
     <Test>
     Public Sub SaveTakesTheNextNumberAndStoresHeaderAndItems()
-        Dim slNo As Integer = SaveRequest("Water damage", {"IT1", "PC102", 3}, {"IT2", "AM201", 2})
+        Dim slNo As Integer = SaveRequest("OU1", "U1", "Water damage", {"IT1", "PC102", 3}, {"IT2", "AM201", 2})
 
         Assert.That(New CssdBLL().GetDamageRequestSlNo(), [Is].EqualTo((slNo + 1).ToString()))
         Dim header As DataTable = New CssdBLL().GetDamageRequest("", slNo.ToString())
@@ -40,7 +40,7 @@ Public Class DamageRequestRulesTests
 
     <Test>
     Public Sub ApprovalStoresFlagsPerItemAndApprovesTheRequestOnlyWhenAnItemIs()
-        Dim slNo As Integer = SaveRequest("Expired", {"IT1", "PC101", 1}, {"IT2", "AM201", 1}, {"IT3", "CS301", 1})
+        Dim slNo As Integer = SaveRequest("OU1", "U1", "Expired", {"IT1", "PC101", 1}, {"IT2", "AM201", 1}, {"IT3", "CS301", 1})
         Dim approval As New CSSDDamageRequestDto With {.DRC_SLNO = slNo}
         approval.DamageRequestItem.Add(New CSSDDamageRequestItemDto With {.IT_CODE = "IT2", .OU_CODE = "OU1", .DRC_REJECTED = "Y"c,
                                                                           .DRD_APPREJDATE = New Date(2026, 12, 2), .DRC_APREJUSCODE = "U2"})
@@ -62,8 +62,8 @@ Public Class DamageRequestRulesTests
 
     <Test>
     Public Sub HistoryFiltersByNumberAndLeavesOutCancelledRequests()
-        Dim kept As Integer = SaveRequest("Kept", {"IT4", "SG401", 1})
-        Dim cancelled As Integer = SaveRequest("Cancelled", {"IT4", "SG401", 2})
+        Dim kept As Integer = SaveRequest("OU1", "U1", "Kept", {"IT4", "SG401", 1})
+        Dim cancelled As Integer = SaveRequest("OU1", "U1", "Cancelled", {"IT4", "SG401", 2})
         Dim damage As New DamageBLL()
 
         Dim one As DataTable = damage.GetDamageHistoryList(New DamageDto With {.OU_CODE = "OU1", .DMC_SLNO = kept.ToString()})
